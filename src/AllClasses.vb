@@ -55,6 +55,7 @@ Public Class clsLinkedList
             LastNode.NextNode = CurrentNode
             CurrentNode.PreviousNode = LastNode
             LastNode = CurrentNode
+            intPosition = CurrentNode.intIndex
         End If
     End Sub
 
@@ -140,6 +141,8 @@ Public Class clsLinkedList
         FirstNode = Nothing
         LastNode = Nothing
         CurrentNode = Nothing
+        intNodeCount = 0
+        intPosition = -1
     End Sub
 
     Private Sub ShowList()
@@ -483,10 +486,11 @@ Public Class DayBellInfo
 
 End Class
 
-Public Class EnDecrypt_v2
+Public Class EnDecrypt
 
 
     Dim TripleDes As New TripleDESCryptoServiceProvider
+    Dim TripleDesForReg As New TripleDESCryptoServiceProvider
 
     Private Function TruncateHash(ByVal key As String, ByVal length As Integer) As Byte()
 
@@ -501,20 +505,22 @@ Public Class EnDecrypt_v2
         Return hash
     End Function
     Sub New()
-        ' Initialize the crypto provider.
-        TripleDes.Key = TruncateHash("ENCRYPTION_KEY_PLACEHOLDER", TripleDes.KeySize \ 8)
+        ' Initialize the crypto providers: one with the database key, one with the registry key.
+        TripleDes.Key = TruncateHash(gcstrDbKeyforEnDecrypt, TripleDes.KeySize \ 8)
         TripleDes.IV = TruncateHash("", TripleDes.BlockSize \ 8)
+        TripleDesForReg.Key = TruncateHash(gcstrRegKeyforEnDecrypt, TripleDesForReg.KeySize \ 8)
+        TripleDesForReg.IV = TripleDes.IV
 
     End Sub
 
-    Public Function EncryptDate(ByVal dtDate As Date) As String
-        'Encrypts a given Date in Short Date Format
+    Public Function EncryptDate(ByVal dtDate As Date, Optional ByVal blnForReg As Boolean = False) As String
+        'Encrypts a given Date in Short Date Format, with the registry key if blnForReg, else the database key
         Dim strText As String = ""
         ' Convert Short Date to simple String
         strText = dtDate.ToShortDateString
         Try
             If Not String.IsNullOrEmpty(strText) Then
-                strText = EncryptText(strText)
+                strText = EncryptText(strText, blnForReg)
             End If
         Catch ex As Exception
             MsgBox("Encrypt trial code exception: " & ex.Message)
@@ -523,18 +529,46 @@ Public Class EnDecrypt_v2
         Return strText
     End Function
 
-    Public Function DecryptDateText(ByVal strEncryptedDateString As String) As Date
-        'Decrypts an encrypted String Back to an Original Short Date Format
+    Public Function DecryptDateText(ByVal strEncryptedDateString As String, Optional ByVal blnForReg As Boolean = False) As Date
+        'Decrypts an encrypted String Back to an Original Short Date Format, with the key EncryptDate used
         Dim dtDate As Date = Nothing
         Try
             If Not String.IsNullOrEmpty(strEncryptedDateString) Then
-                dtDate = CDate(DecryptText(strEncryptedDateString))
+                dtDate = CDate(DecryptText(strEncryptedDateString, blnForReg))
             End If
         Catch ex As Exception
             MsgBox("Decrypt trial code exception: " & ex.Message)
             Return dtDate
         End Try
         Return dtDate
+    End Function
+
+    Public Function DecryptLicenseCode(ByVal strEncryptedCode As String, ByVal blnForReg As Boolean) As String
+        'Decrypts an encrypted Licence Code or Statement Back to its Original Text
+        Dim strText As String = ""
+        If Not String.IsNullOrEmpty(strEncryptedCode) Then
+            strText = DecryptText(strEncryptedCode, blnForReg)
+        End If
+        Return strText
+    End Function
+
+    Public Function DecryptStatementCode(ByVal strEncryptedStatement As String) As String
+        'Decrypts an encrypted Licence Statement from the Database Back to its Original Text
+        Return DecryptLicenseCode(strEncryptedStatement, False)
+    End Function
+
+    Public Function DecryptPeriodNumberText(ByVal strEncryptedPeriod As String) As Integer
+        'Decrypts an encrypted Period from the Database Back to its Number of Days
+        Dim intDays As Integer = 0
+        Try
+            If Not String.IsNullOrEmpty(strEncryptedPeriod) Then
+                intDays = CInt(DecryptText(strEncryptedPeriod))
+            End If
+        Catch ex As Exception
+            MsgBox("Decrypt period code exception: " & ex.Message)
+            Return 0
+        End Try
+        Return intDays
     End Function
 
     Public Function EncryptActivationKey(ByVal strSN As String) As String
@@ -580,13 +614,13 @@ Public Class EnDecrypt_v2
         Return strText
     End Function
 
-    Private Function EncryptText(ByVal strText As String) As String
+    Private Function EncryptText(ByVal strText As String, Optional ByVal blnForReg As Boolean = False) As String
         Dim strEncryptedText As String = ""
 
         Try
             Dim plaintextBytes() As Byte = System.Text.Encoding.Unicode.GetBytes(strText)
             Dim ms As New System.IO.MemoryStream
-            Dim encStream As New CryptoStream(ms, TripleDes.CreateEncryptor(), System.Security.Cryptography.CryptoStreamMode.Write)
+            Dim encStream As New CryptoStream(ms, If(blnForReg, TripleDesForReg, TripleDes).CreateEncryptor(), System.Security.Cryptography.CryptoStreamMode.Write)
 
             encStream.Write(plaintextBytes, 0, plaintextBytes.Length)
             encStream.FlushFinalBlock()
@@ -601,14 +635,14 @@ Public Class EnDecrypt_v2
     End Function
 
 
-    Private Function DecryptText(ByVal strEncryptedText As String) As String
+    Private Function DecryptText(ByVal strEncryptedText As String, Optional ByVal blnForReg As Boolean = False) As String
 
         Dim strText As String = ""
 
         Try
             Dim encryptedBytes() As Byte = Convert.FromBase64String(strEncryptedText)
             Dim ms As New System.IO.MemoryStream
-            Dim decStream As New CryptoStream(ms, TripleDes.CreateDecryptor(), System.Security.Cryptography.CryptoStreamMode.Write)
+            Dim decStream As New CryptoStream(ms, If(blnForReg, TripleDesForReg, TripleDes).CreateDecryptor(), System.Security.Cryptography.CryptoStreamMode.Write)
 
             decStream.Write(encryptedBytes, 0, encryptedBytes.Length)
             decStream.FlushFinalBlock()

@@ -21,7 +21,7 @@ Public Class CTimer
     Public Shared lngSeconds As Long
 
     Public Sub Register(ByVal objSecond As SecondDel)
-
+        evtSecond = objSecond
     End Sub
 
     ''' <summary>
