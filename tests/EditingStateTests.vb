@@ -2,9 +2,14 @@ Imports Xunit
 
 Public Class EditingStateTests
 
-    <Fact>
-    Public Sub DayBellStateFlagsCascade()
-        Dim objState As New DayBellState()
+    ''' <summary>
+    ''' DayBellState and DayBellInfo share the same flag rules.
+    ''' </summary>
+    <Theory>
+    <InlineData(GetType(DayBellState))>
+    <InlineData(GetType(DayBellInfo))>
+    Public Sub DayFlagsCascade(ByVal objType As Type)
+        Dim objState As Object = Activator.CreateInstance(objType)
         objState.IsChanged = True
         objState.IsReady = True
         objState.IsDeleted = True
@@ -33,31 +38,15 @@ Public Class EditingStateTests
     End Sub
 
     <Fact>
-    Public Sub DayBellInfoFlagsCascadeAndReset()
+    Public Sub DayBellInfoResetsItsFlags()
         Dim objInfo As New DayBellInfo()
-        objInfo.IsChanged = True
-        objInfo.IsReady = True
-        objInfo.IsDeleted = True
-        Assert.True(objInfo.IsUpdated)
-        Assert.False(objInfo.IsChanged)
-        Assert.False(objInfo.IsReady)
-        objInfo.IsBackedUp = True
-        objInfo.IsUpdated = False
-        Assert.False(objInfo.IsDeleted)
-        Assert.False(objInfo.IsBackedUp)
-        objInfo.IsChanged = True
-        objInfo.IsReady = True
-        objInfo.IsReady = False
-        Assert.False(objInfo.IsChanged)
-        objInfo.IsReady = True
-        objInfo.IsChanged = False
-        Assert.False(objInfo.IsReady)
-
         objInfo.IsFull = True
         objInfo.SpecialEventApplied = True
+        objInfo.IsUpdated = True
         objInfo.ResetBlnIndicators()
         Assert.False(objInfo.IsFull)
         Assert.False(objInfo.SpecialEventApplied)
+        Assert.False(objInfo.IsUpdated)
     End Sub
 
     <Fact>

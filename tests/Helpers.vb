@@ -29,6 +29,15 @@ Public Module Helpers
     End Function
 
     ''' <summary>
+    ''' Makes an object whose constructor may show message boxes, and closes them.
+    ''' </summary>
+    Public Function MakeClosingBoxes(Of T)(ByVal make As Func(Of T)) As T
+        Dim objMade As T = Nothing
+        CloseBoxes(Sub() objMade = make())
+        Return objMade
+    End Function
+
+    ''' <summary>
     ''' A new root folder under the temp folder, with HKLM\SOFTWARE\Elmelia deleted.
     ''' </summary>
     Public Function NewRoot() As String

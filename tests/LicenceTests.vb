@@ -5,16 +5,10 @@ Imports Xunit
 
 Public Class InitialCodeTests
 
-    Private Function NewInitialCode(ByVal strRoot As String) As InitialCode
-        Dim objCode As InitialCode = Nothing
-        CloseBoxes(Sub() objCode = New InitialCode(strRoot, True))
-        Return objCode
-    End Function
-
     <Fact>
     Public Sub CheckDatabaseFindsTheFolderAndTheFileAccdbFirst()
         Dim strRoot As String = NewRoot()
-        Dim objCode As InitialCode = NewInitialCode(strRoot)
+        Dim objCode As InitialCode = MakeClosingBoxes(Function() New InitialCode(strRoot, True))
         Dim blnFound As Boolean = True
         Assert.Equal(1, CloseBoxes(Sub() blnFound = objCode.CheckDatabase()))
         Assert.False(blnFound)
@@ -41,7 +35,7 @@ Public Class InitialCodeTests
     Public Sub TheShippedRecordHasNoCodes()
         Dim strRoot As String = NewRoot()
         MakeDatabase(strRoot)
-        Dim objCode As InitialCode = NewInitialCode(strRoot)
+        Dim objCode As InitialCode = MakeClosingBoxes(Function() New InitialCode(strRoot, True))
         Assert.True(objCode.RetrieveInitialCode())
         Assert.Equal("", objCode.DbActivationKey & objCode.TrialOrLeaseStartDateCode & objCode.TrialOrLeasePeriodcode & objCode.LicenseCode & objCode.LicenseStatement)
         Assert.Equal(CDate(Nothing), objCode.UpdateDate)
@@ -51,14 +45,14 @@ Public Class InitialCodeTests
     Public Sub SavedCodesAreReadBack()
         Dim strRoot As String = NewRoot()
         MakeDatabase(strRoot)
-        Dim objCode As InitialCode = NewInitialCode(strRoot)
+        Dim objCode As InitialCode = MakeClosingBoxes(Function() New InitialCode(strRoot, True))
         Assert.True(objCode.SaveNicNameAsKeyInDB("nic code"))
         Assert.True(objCode.SaveStartDateInDB("date code"))
         Assert.Equal("nic code", objCode.DbActivationKey)
         Assert.Equal("date code", objCode.TrialOrLeaseStartDateCode)
         Assert.Equal(Today, objCode.UpdateDate)
 
-        Dim objAgain As InitialCode = NewInitialCode(strRoot)
+        Dim objAgain As InitialCode = MakeClosingBoxes(Function() New InitialCode(strRoot, True))
         Assert.Equal("nic code", objAgain.DbActivationKey)
         Assert.Equal("date code", objAgain.TrialOrLeaseStartDateCode)
     End Sub
@@ -66,7 +60,7 @@ Public Class InitialCodeTests
     <Fact>
     Public Sub SavingWithoutADatabaseFails()
         Dim strRoot As String = NewRoot()
-        Dim objCode As InitialCode = NewInitialCode(strRoot)
+        Dim objCode As InitialCode = MakeClosingBoxes(Function() New InitialCode(strRoot, True))
         Dim blnSaved As Boolean = True
         Assert.True(CloseBoxes(Sub() blnSaved = objCode.SaveStartDateInDB("date code")) > 0)
         Assert.False(blnSaved)
@@ -76,20 +70,11 @@ End Class
 
 Public Class LicenseAndActivationInfoTests
 
-    ''' <summary>
-    ''' As the scheduler starts it.
-    ''' </summary>
-    Private Function StartLicence(ByVal strRoot As String) As LicenseAndActivationInfo
-        Dim objLicence As LicenseAndActivationInfo = Nothing
-        CloseBoxes(Sub() objLicence = New LicenseAndActivationInfo(strRoot, True))
-        Return objLicence
-    End Function
-
     <Fact>
     Public Sub TheShippedRecordIsRefused()
         Dim strRoot As String = NewRoot()
         MakeDatabase(strRoot)
-        Dim objLicence As LicenseAndActivationInfo = StartLicence(strRoot)
+        Dim objLicence As LicenseAndActivationInfo = MakeClosingBoxes(Function() New LicenseAndActivationInfo(strRoot, True))
         ' The record sets no period.
         Assert.False(objLicence.GetInitialCode())
         Dim blnVerified As Boolean = True
@@ -102,14 +87,14 @@ Public Class LicenseAndActivationInfoTests
         Assert.Equal("", objLicence.GetLicenseStatement())
         Assert.Equal(CDate(Nothing), objLicence.GetTrialLeaseStartDate())
         Assert.Equal(-1, objLicence.TrialOrLeaseRemainingDays())
-        Assert.False(Registry.LocalMachine.OpenSubKey("SOFTWARE\Elmelia") IsNot Nothing)
+        Assert.Null(Registry.LocalMachine.OpenSubKey("SOFTWARE\Elmelia"))
     End Sub
 
     <Fact>
     Public Sub TrialDataGoesToTheRegistryAndTheRecord()
         Dim strRoot As String = NewRoot()
         MakeDatabase(strRoot)
-        Dim objLicence As LicenseAndActivationInfo = StartLicence(strRoot)
+        Dim objLicence As LicenseAndActivationInfo = MakeClosingBoxes(Function() New LicenseAndActivationInfo(strRoot, True))
         Dim dtStart As Date = Today.AddDays(-10)
         Assert.True(objLicence.SetTrialDataInRegAndDb(dtStart))
 
@@ -138,7 +123,7 @@ Public Class LicenseAndActivationInfoTests
     Public Sub ActivationKeysAreRefused()
         Dim strRoot As String = NewRoot()
         MakeDatabase(strRoot)
-        Dim objLicence As LicenseAndActivationInfo = StartLicence(strRoot)
+        Dim objLicence As LicenseAndActivationInfo = MakeClosingBoxes(Function() New LicenseAndActivationInfo(strRoot, True))
         Dim blnValid As Boolean = True
         Assert.Equal(1, CloseBoxes(Sub() blnValid = objLicence.ValidateActivationKey()))
         Assert.False(blnValid)

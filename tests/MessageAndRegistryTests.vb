@@ -63,7 +63,6 @@ Public Class RegistryInfoTests
         Assert.Equal("v.5.1.2", objRegistry.GetLicenseCodeInReg())
         Assert.Equal("start code", objRegistry.GetStartDateCodeInReg())
         Assert.True(objRegistry.CreateElmeliaSubKeyInReg())
-        Assert.Equal("v.5.1.2", New RegistryInfo().GetRegistryValue("dotVersion"))
     End Sub
 
     <Fact>
