@@ -36,8 +36,8 @@ Public Class MessageAndLog
     End Sub
 
     Public Sub New(ByVal strRootPath As String, Optional ByVal blnIsSchdlr As Boolean = False)
+        Me.New(blnIsSchdlr)
         str_drameLioRootPath = strRootPath
-        blnIsScheduler = blnIsSchdlr
         CheckAndCreateLogFiles()
     End Sub
 

@@ -9,7 +9,7 @@ Public Class SemesterInfo
     Private strStart As String
     Private strEnd As String
     Private blnValid As Boolean
-    Private dtUpdateDate As String
+    Private dtUpdateDate As Date
     Private intStartDayNo As Integer
     Private intEndDayNo As Integer
 
