@@ -128,12 +128,13 @@ Public Class MessageAndLog
             End If
             blnGetIt = True
         Catch exp As Exception
-            ' The error is logged only when that log's flag is set. Otherwise a controller
-            ' instance shows a box and a scheduler instance reports nothing. Either way the result
-            ' is False.
+            ' The error is logged only when that log's flag is set. Otherwise it is shown in a
+            ' box. Either way the result is False.
             If blnIsScheduler Then
                 If blnSchedulerLogOK Then
                     LogMessage(exp.Message, strSchedulerLogFile)
+                Else
+                    MessageBox.Show("CheckAndCreateLogFiles() Exception: " & exp.Message)
                 End If
             Else
                 If blnControllerLogOK Then
@@ -192,9 +193,9 @@ Public Class MessageAndLog
                     dtTmpDate = File.GetCreationTime(strFile)
                     If dtTmpDate.Year < dtDate.Year Then
                         ' File created in an earlier year: with dtDate in month 6, a file from
-                        ' month 5 gives 12 - 5 + 6 = 13 and is deleted. A file from month 6 gives
-                        ' 12 and is kept.
-                        If (12 - dtTmpDate.Month + dtDate.Month) > 12 Then
+                        ' month 5 of the year before gives 12 - 5 + 6 = 13 and is deleted. A file
+                        ' from month 6 gives 12 and is kept. Each further year adds 12.
+                        If (12 * (dtDate.Year - dtTmpDate.Year) - dtTmpDate.Month + dtDate.Month) > 12 Then
                             My.Computer.FileSystem.DeleteFile(strFile)
                         End If
                     Else

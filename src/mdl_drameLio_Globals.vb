@@ -998,7 +998,7 @@ Public Module mdl_drameLio_Globals
     ''' </summary>
     Public Const gcstr_BellAlarmDbFolderName As String = "Database"
     Public Const gcstr_BellOnlyAccdbName As String = "drameLioDB.accdb"
-    Public Const gcstr_BellOnlyMdbName As String = "drameLioDB.accdb"
+    Public Const gcstr_BellOnlyMdbName As String = "drameLioDB.mdb"
     Public Const gcstr_BellAlarmAccdbName As String = "drameLioPlusDB.accdb"
     Public Const gcstr_BellAlarmMdbName As String = "drameLioPlusDB.mdb"
 
