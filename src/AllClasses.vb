@@ -103,7 +103,7 @@ Public Class clsLinkedList
 
     Public Function GetFirst() As Object
         If FirstNode Is Nothing Then
-            Return -1L
+            Return gclngNull
         End If
         CurrentNode = FirstNode
         GetFirst = CurrentNode.objData
@@ -113,7 +113,7 @@ Public Class clsLinkedList
     Public Function GetNext() As Object
         If CurrentNode Is Nothing Or intPosition >= intNodeCount - 1 Then
             CurrentNode = LastNode
-            Return -1L
+            Return gclngNull
         End If
 
         CurrentNode = CurrentNode.NextNode
@@ -124,7 +124,7 @@ Public Class clsLinkedList
     Public Function GetPrevious() As Object
         If CurrentNode Is Nothing Or intPosition < 1 Then
             CurrentNode = FirstNode
-            Return -1L
+            Return gclngNull
         End If
         CurrentNode = CurrentNode.PreviousNode
         GetPrevious = CurrentNode.objData
@@ -171,8 +171,8 @@ Public Class DayBellInfo
     '<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<
 
     Public Sub New()
-        intCurrentMode = -1
-        intModeInChange = -1
+        intCurrentMode = gcintInitialMode
+        intModeInChange = gcintInitialMode
         dtCurrentDate = Nothing
         dtDateInChange = Nothing
         dtSelectedDate = Nothing

@@ -8,8 +8,8 @@ Public Class DayBellState
     ''' Mode, date and name each come as a current value and an in-change value, both starting at
     ''' -1, Nothing or empty.
     ''' </summary>
-    Private intCurrentMode As Integer = -1          ' Mode of Current day
-    Private intModeInChange As Integer = -1         ' New mode: Date or Name
+    Private intCurrentMode As Integer = gcintInitialMode          ' Mode of Current day
+    Private intModeInChange As Integer = gcintInitialMode         ' New mode: Date or Name
 
     ''' <summary>
     ''' These dates default to DateTime.MinValue, since Nothing on a Date is not a null.

@@ -23,7 +23,7 @@ Public Class HolidayGridData
         dtDate = HolidayDate
         ' Year 9000 marks a holiday that repeats every year. Its text is day/month with no
         ' padding, e.g. 5 March gives "5/3".
-        If dtDate.Year = 9000 Then
+        If dtDate.Year = gcintEveryYear Then
             blnIsEveryYear = True
             strDate = dtDate.Day & "/" & dtDate.Month
         Else

@@ -195,11 +195,11 @@ Public Class MessageAndLog
                         ' File created in an earlier year: with dtDate in month 6, a file from
                         ' month 5 of the year before gives 12 - 5 + 6 = 13 and is deleted. A file
                         ' from month 6 gives 12 and is kept. Each further year adds 12.
-                        If (12 * (dtDate.Year - dtTmpDate.Year) - dtTmpDate.Month + dtDate.Month) > 12 Then
+                        If (12 * (dtDate.Year - dtTmpDate.Year) - dtTmpDate.Month + dtDate.Month) > gcintMaxLogFileDuration Then
                             My.Computer.FileSystem.DeleteFile(strFile)
                         End If
                     Else
-                        If (dtDate.Month - dtTmpDate.Month) > 12 Then
+                        If (dtDate.Month - dtTmpDate.Month) > gcintMaxLogFileDuration Then
                             My.Computer.FileSystem.DeleteFile(strFile)
                         End If
                     End If

@@ -4,7 +4,7 @@ Public Class SpecificDayData
 
     Private intDayNo2 As Integer = -1           ' First one is two days linked
     Private intYearNo As Integer = -1           ' year
-    Private intBellPointer As Integer = -1      ' Days bell settings pointer
+    Private intBellPointer As Integer = gcintBellPointerInitialValue      ' Days bell settings pointer
     Private strBellSettings As String = ""      ' Days bell settings
     Private blnSettingsAdopted As Boolean = False   ' Is current setting adopted?
     Private blnTemplateApplied As Boolean = False   ' Is current day's templated
