@@ -796,9 +796,9 @@ Public Class HolidayUnderChange
     Public Sub New()
     End Sub
 
-    Public Sub New(ByVal [Holiday] As HolidayGridData, ByVal State As Integer, Optional ByVal RowIndex As Integer = -1, Optional ByVal IsSettled As Boolean = False)
+    Public Sub New(ByVal Holiday As HolidayGridData, ByVal State As Integer, Optional ByVal RowIndex As Integer = -1, Optional ByVal IsSettled As Boolean = False)
 
-        objRowBeforeChange = [Holiday]
+        objRowBeforeChange = Holiday
 
         'Make copies of the Holiday Data's Name and Date before a change has been affected.
         If objRowBeforeChange Is Nothing Then
@@ -897,7 +897,6 @@ Public Class IndexObjectBackup
     Public Sub New(ByVal Index As Integer, ByVal Data As Object, Optional ByVal Name As String = "")
         intIndex = Index
         strItemName = Name
-        objData = New Object
         objData = Data
     End Sub
 

@@ -38,7 +38,7 @@ Public Class DayBellData
         dtSpecificDayDate = Nothing
 
         If blnIsTemplate Then
-            strTemplateDayName = CStr(strDateOrName)
+            strTemplateDayName = strDateOrName
         Else
             dtSpecificDayDate = CDate(strDateOrName)
         End If

@@ -19,7 +19,7 @@ Public Class MessageAndLog
     Private blnIsScheduler As Boolean = False
     Private blnControllerLogOK As Boolean = False
     Private blnSchedulerLogOK As Boolean = False
-    Private strMessageCaption As String = strMessageCaption
+    Private strMessageCaption As String
 
     ''' <summary>
     ''' This constructor creates no folders or files and keeps the root path already set. Logging

@@ -1,4 +1,3 @@
-Imports System.Convert
 ''' <summary>
 ''' Bell day information
 ''' </summary>

@@ -7,10 +7,10 @@ Public Class TermInfo
     Private intYear As Integer = -1
     Private intTermNo As Integer = -1
     ''' <summary>
-    ''' CDate(Nothing) is Date.MinValue (1 Jan 0001), which stands for "no date set" for both dates.
+    ''' Nothing is Date.MinValue (1 Jan 0001), which stands for "no date set" for both dates.
     ''' </summary>
-    Private dtStartDate As Date = CDate(Nothing)
-    Private dtEndDate As Date = CDate(Nothing)
+    Private dtStartDate As Date = Nothing
+    Private dtEndDate As Date = Nothing
     Private intCode As Integer = 0
     Sub New()
     End Sub
