@@ -4,7 +4,7 @@
 ''' 
 Public Class DayBellData
 
-    Private intBellRecordID As String
+    Private intBellRecordID As Integer
     Private dtSpecificDayDate As Date
     Private strTemplateDayName As String
     Private strBellSettings As String = ""

@@ -17,24 +17,24 @@ Module MyMdlCheckDbNull
                 Optional ByVal ObjectType As enumObjectType = enumObjectType.StrType) As Object
 
         ' Values that are not DBNull, including Nothing, are returned unchanged.
-        Dim strObject As Object
-        strObject = obj
+        Dim objReturn As Object
+        objReturn = obj
 
         ' For string
         If ObjectType = enumObjectType.StrType And IsDBNull(obj) Then
-            strObject = ""
+            objReturn = ""
 
             ' For integer type
         ElseIf ObjectType = enumObjectType.IntType And IsDBNull(obj) Then
             ' The replacement is boxed as Integer 0 for IntType and as Double 0.0 for DblType.
-            strObject = 0
+            objReturn = 0
 
             ' For double type
         ElseIf ObjectType = enumObjectType.DblType And IsDBNull(obj) Then
-            strObject = 0.0
+            objReturn = 0.0
         End If
 
-        Return strObject
+        Return objReturn
 
     End Function
 End Module

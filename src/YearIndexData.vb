@@ -5,7 +5,7 @@
 Public Class YearIndexData
     Private intMode As Integer = -1
     Private intYear As Integer = 0
-    Private strDefindedTerms As String = ""
+    Private strDefinedTerms As String = ""
     Private intTermTotal As Integer = 0
     Private strTemplatedTerms As String = ""
     Private strAppliedTemplateName As String = ""
@@ -26,7 +26,7 @@ Public Class YearIndexData
                    Optional intTotal As Integer = 0, Optional blnDone As Boolean = False)
         intMode = intMd
         intYear = intYr
-        strDefindedTerms = strDefindedTms
+        strDefinedTerms = strDefindedTms
         intTermTotal = intTotal
         strTemplatedTerms = strTemplatedTms
         strAppliedTemplateName = strName
@@ -49,16 +49,12 @@ Public Class YearIndexData
             Me.intYear = value
         End Set
     End Property
-    ''' <summary>
-    ''' The property name is spelled differently from its field strDefindedTerms. Code outside the
-    ''' class uses DefinedTerms.
-    ''' </summary>
     Public Property DefinedTerms As String
         Get
-            Return Me.strDefindedTerms
+            Return Me.strDefinedTerms
         End Get
         Set(value As String)
-            Me.strDefindedTerms = value
+            Me.strDefinedTerms = value
         End Set
     End Property
     Public Property TermTotal As Integer
